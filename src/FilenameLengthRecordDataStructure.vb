@@ -66,8 +66,8 @@ Public Class FilenameLengthRecordArray
         End Set
     End Property
 
-    Public Sub Add(ByVal [record] As FilenameLengthRecord)
-        _arraylist.Add([record])
+    Public Sub Add(ByVal record As FilenameLengthRecord)
+        _arraylist.Add(record)
     End Sub
 
     Public Sub Clear()
@@ -88,8 +88,8 @@ Public Class FilenameLengthRecordArray
     ''' Matches by reference, since FilenameLengthRecord does not override Equals. Only the first
     ''' match is removed, and an absent record is ignored.
     ''' </summary>
-    Public Sub Remove(ByVal [record] As FilenameLengthRecord)
-        _arraylist.Remove([record])
+    Public Sub Remove(ByVal record As FilenameLengthRecord)
+        _arraylist.Remove(record)
     End Sub
 
 End Class
